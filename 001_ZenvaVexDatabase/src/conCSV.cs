@@ -178,6 +178,7 @@ public class conCSV
                     try
                     {
                         OleDbCommand objCmd = new OleDbCommand("", objdcn);
+                        objCmd.Transaction = objTra;
                         try
                         {
                             objCmd.CommandText = strSQL;
@@ -238,11 +239,11 @@ public class conCSV
         strFile = "";
         lngCnt = 0;
         functionReturnValue = new string[1];
-        string[] dai = System.IO.Directory.GetFiles(strPath + @"\", "*.csv");
+        string[] dai = System.IO.Directory.GetFiles(strPath, "*.csv");
         foreach(string temp in dai)
         {
             functionReturnValue = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((System.Array)functionReturnValue, new string[lngCnt + 1]);
-            functionReturnValue[lngCnt] = temp.Replace((strPath + @"\"), "");
+            functionReturnValue[lngCnt] = Path.GetFileName(temp);
             lngCnt++;
         }
         if (lngCnt == 0)
@@ -264,7 +265,7 @@ public class conCSV
         {
             int loopTo = functionReturnValue.Length - 1;
             for (iCnt = 0; iCnt <= loopTo; iCnt++)
-                functionReturnValue[iCnt] = "F" + iCnt.ToString();
+                functionReturnValue[iCnt] = "F" + (iCnt + 1).ToString();
         }
         return functionReturnValue;
     }
