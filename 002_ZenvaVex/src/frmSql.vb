@@ -378,6 +378,8 @@ Public Class frmSql
         m_strFileName = ""
         m_blnEdit = False
         g_blnOpen = False
+        ' Mono's TextBox shows its own menu over ContextMenuStrip1 unless this is cleared.
+        txtSQL.ContextMenu = Nothing
         msub_setFormInit()
         gsub_setTitle(Me, mcst_strProgramName, m_strFileName, m_blnEdit, g_strViewCON)
     End Sub
