@@ -755,8 +755,9 @@ Public Class frmSql
     Private Sub mnuTableSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
                                                                         Handles mnuTableSelect.Click
 
-        ' Cleared first so that a cancelled selector inserts nothing.
+        ' Both are cleared first so that a cancelled selector inserts nothing.
         g_strSelectTableName = ""
+        g_strSelectFieldName = ""
 
         frmTableSelector.ShowDialog()
 
