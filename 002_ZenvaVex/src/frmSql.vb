@@ -679,8 +679,9 @@ Public Class frmSql
                    ByVal e As System.EventArgs) Handles オプション設定OToolStripMenuItem.Click
 
         frmOption.ShowDialog()
-        ' Applies a changed font size right away.
+        ' Applies the changed settings right away; Mono raises no Activated after the dialog.
         msub_setFormInit()
+        msub_setFooter()
     End Sub
 
     Private Sub 目次ToolStripMenuItem_Click_1(ByVal sender As System.Object, _
