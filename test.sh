@@ -7,7 +7,8 @@ dotnet build 002_ZenvaVex/tests -nologo -v q || exit 1
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
 results="$(mktemp -d)"
 # The program keeps its settings in the registry under HOME: the tests get a home of their own.
-HOME="$results" xvfb-run -a mono "$runner" --work="$results" \
+# One agent at a time: two test processes opening the display at once could fail to open it.
+HOME="$results" xvfb-run -a mono "$runner" --agents=1 --work="$results" \
     001_ZenvaVexDatabase/tests/bin/Debug/net48/ZenvaVex.Database.Tests.dll \
     002_ZenvaVex/tests/bin/Debug/net48/ZenvaVex.Tests.dll
 status=$?
