@@ -12,7 +12,7 @@ Public Class frmTableSelector
         ListBox1.Font = New System.Drawing.Font("ＭＳ ゴシック", g_intFontSize, System.Drawing.FontStyle.Regular)
         strValue = cls_conCSV.gfnc_strFileList(g_strFLN)
         ListBox1.Items.Clear()
-        If strValue.Length > 0 Then
+        If strValue Is Nothing = False Then
             For intCnt = 0 To strValue.Length - 1
                 ' Names are stored trimmed, so a selected table name never has surrounding spaces.
                 ListBox1.Items.Add(strValue(intCnt).Trim)

@@ -206,6 +206,23 @@ Public Class ProgramTests
     End Sub
 
     <Test>
+    Public Sub TableSelectorOnAFolderWithoutCsvIsEmptyAndInsertsNothing()
+        IO.File.Delete(IO.Path.Combine(m_strFolder, "sales.csv"))
+        IO.File.Delete(IO.Path.Combine(m_strFolder, "stock.csv"))
+        Dim objSql As frmSql = StartSql("SELECT ")
+        Dim intCount As Integer = -1
+        WhenShown("frmTableSelector",
+                  Sub(form)
+                      intCount = CType(form, frmTableSelector).ListBox1.Items.Count
+                      form.Close()
+                  End Sub)
+        objSql.mnuTableSelect.PerformClick()
+        Assert.AreEqual(0, intCount)
+        Assert.AreEqual("SELECT ", objSql.txtSQL.Text)
+        Assert.IsTrue(objSql.Visible)
+    End Sub
+
+    <Test>
     Public Sub SqlFileIsSavedAndOpenedInShiftJisWithTheTitle()
         Dim strText As String = "SELECT * FROM [売上.csv] WHERE 品名 = '林檎'"
         Dim strFile As String = IO.Path.Combine(m_strFolder, "問い合わせ.c2e")
