@@ -23,7 +23,7 @@ Public Class frmOption
         If IsNumeric(txtRowMax.Text) = True Then
             ' Rounds and adds separators, so "1234.6" becomes "1,235"; CInt still reads the comma
             ' form later.
-            txtRowMax.Text = Format(CInt(txtRowMax.Text), "#,##0")
+            txtRowMax.Text = Format(Math.Round(CDbl(txtRowMax.Text)), "#,##0")
         End If
     End Sub
 
@@ -37,7 +37,7 @@ Public Class frmOption
         If IsNumeric(txtRowMax.Text) = True Then
             ' The lower bound tests the rounded value and the upper bound the raw one, so "0.6"
             ' rounds to 1 and passes while "65535.2" is rejected.
-            If CInt(txtRowMax.Text) <= 0 Then
+            If Math.Round(CDbl(txtRowMax.Text)) <= 0 Then
                 bolMsg = True
             ElseIf CDbl(txtRowMax.Text) > 65535 Then
                 bolMsg = True
@@ -88,7 +88,7 @@ Public Class frmOption
         If IsNumeric(txtFontSize.Text) = True Then
             ' As above, "7.6" rounds to 8 and passes, but "16.4" fails because CDbl keeps the
             ' fraction.
-            If CInt(txtFontSize.Text) < 8 Then
+            If Math.Round(CDbl(txtFontSize.Text)) < 8 Then
                 bolMsg = True
             ElseIf CDbl(txtFontSize.Text) > 16 Then
                 bolMsg = True

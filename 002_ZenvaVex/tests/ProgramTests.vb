@@ -81,9 +81,17 @@ Public Class ProgramTests
         Dim objSql As frmSql = StartSql()
         Dim blnValid As Boolean = True
         Dim strMessage As Func(Of String) = Nothing
+        Dim lstBeyondInteger As New List(Of String)
         WhenShown("frmOption",
                   Sub(form)
                       Dim objForm As frmOption = CType(form, frmOption)
+                      For Each objBox As TextBox In {objForm.txtRowMax, objForm.txtFontSize}
+                          Dim strKept As String = objBox.Text
+                          objBox.Text = "99999999999"
+                          Dim strBeyond As Func(Of String) = AnswerMessage(DialogResult.OK)
+                          lstBeyondInteger.Add(objForm.ValidateChildren() & " " & strBeyond())
+                          objBox.Text = strKept
+                      Next
                       objForm.txtFontSize.Text = "17"
                       strMessage = AnswerMessage(DialogResult.OK)
                       blnValid = objForm.ValidateChildren()
@@ -96,6 +104,10 @@ Public Class ProgramTests
         objSql.オプション設定OToolStripMenuItem.PerformClick()
         Assert.IsFalse(blnValid)
         StringAssert.Contains("8 ～ 16", strMessage())
+        Assert.AreEqual(2, lstBeyondInteger.Count)
+        StringAssert.StartsWith("False 入力された値が不正です。", lstBeyondInteger(0))
+        StringAssert.Contains("1 ～ 65,535", lstBeyondInteger(0))
+        StringAssert.Contains("8 ～ 16", lstBeyondInteger(1))
         Assert.AreEqual("最大表示行数：1,000, フォントサイズ：12, フィールド名：NO, デフォルトパス：" & m_strFolder,
                         objSql.ToolStripStatusLabel1.Text)
         Assert.AreEqual(12, CInt(objSql.txtSQL.Font.Size))
