@@ -422,6 +422,10 @@ Public Class frmSql
 
         OpenFileDialog1.InitialDirectory = g_strPath
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' Asked once the file is chosen, so a cancelled dialog keeps the edits marked.
+            If mfnc_blnEditClear("ファイル読込") = False Then
+                Exit Sub
+            End If
 
             Dim stream As IO.Stream
             stream = OpenFileDialog1.OpenFile()

@@ -255,7 +255,15 @@ Public Class ProgramTests
         Assert.AreEqual("", objSql.txtSQL.Text)
         StringAssert.StartsWith("(無題) - ", objSql.Text)
 
+        objSql.txtSQL.Text = "edited"
         ChooseFile(objSql.OpenFileDialog1, strFile)
+        strQuestion = AnswerMessage(DialogResult.No)
+        objSql.開くOToolStripMenuItem.PerformClick()
+        StringAssert.Contains("ファイル読込してよろしいですか", strQuestion())
+        Assert.AreEqual("edited", objSql.txtSQL.Text)
+        StringAssert.StartsWith("(無題) (編集) - ", objSql.Text)
+        ChooseFile(objSql.OpenFileDialog1, strFile)
+        AnswerMessage(DialogResult.Yes)
         objSql.開くOToolStripMenuItem.PerformClick()
         Assert.AreEqual(strText, objSql.txtSQL.Text)
         Assert.AreEqual(strFile & " - CSV to Excel [ " & m_strFolder & " ]", objSql.Text)
