@@ -640,13 +640,14 @@ Public Class frmSql
 
 
         ' "SELECT a" & vbCrLf & "FROM t" yields strSQL += "SELECT a" & vbCrLf, then strSQL +=
-        ' "FROM t". Only the last line gets no vbCrLf. Placeholders are emitted unchanged.
+        ' "FROM t". Only the last line gets no vbCrLf. Placeholders are emitted unchanged; a
+        ' double quote is doubled to stay inside the string literal.
         For i = 0 To UBound(strBUFF)
             If strBUFF(i).Trim <> "" Then
                 If i = UBound(strBUFF) Then
-                    strVB = strVB & "strSQL += """ & strBUFF(i) & """" & vbCrLf
+                    strVB = strVB & "strSQL += """ & strBUFF(i).Replace("""", """""") & """" & vbCrLf
                 Else
-                    strVB = strVB & "strSQL += """ & strBUFF(i) & """ & vbCrLf" & vbCrLf
+                    strVB = strVB & "strSQL += """ & strBUFF(i).Replace("""", """""") & """ & vbCrLf" & vbCrLf
                 End If
             End If
         Next

@@ -285,19 +285,25 @@ Public Class ProgramTests
         Assert.AreEqual("品名", objSql.txtSQL.Text)
     End Sub
 
-    <Test>
-    Public Sub VbSourceBuildsStrSqlLineByLine()
-        Dim objSql As frmSql = StartSql("SELECT a" & vbCrLf & "FROM t;")
+    Private Function VbSource(ByVal objSql As frmSql, ByVal strSQL As String) As String
         Dim strSource As String = Nothing
+        objSql.txtSQL.Text = strSQL
         WhenShown("frmVbSource",
                   Sub(form)
                       strSource = CType(form, frmVbSource).txtSource.Text
                       form.Close()
                   End Sub)
         objSql.VBソース変換VToolStripMenuItem.PerformClick()
+        Return strSource
+    End Function
+
+    <Test>
+    Public Sub VbSourceBuildsStrSqlLineByLine()
+        Dim objSql As frmSql = StartSql()
         Assert.AreEqual("Dim strSQL As String" & vbCrLf & "strSQL = """"" & vbCrLf &
                         "strSQL += ""SELECT a"" & vbCrLf" & vbCrLf & "strSQL += ""FROM t""" & vbCrLf &
-                        "Return strSQL", strSource)
+                        "Return strSQL", VbSource(objSql, "SELECT a" & vbCrLf & "FROM t;"))
+        StringAssert.Contains("strSQL += ""SELECT """"a b"""" FROM t""" & vbCrLf, VbSource(objSql, "SELECT ""a b"" FROM t"))
     End Sub
 
     Private Function ExcelOutput(ByVal objSql As frmSql) As String
