@@ -272,7 +272,9 @@ Public Class frmSql
         ' Insertion by scanning down from the largest entry. An equal entry means a duplicate,
         ' which is skipped. Otherwise later entries shift up one slot to keep ascending order.
         For j = 0 To UBound(m_strBUFF)
-            If blnFirst Then
+            If m_strBUFF(j) = "" Then
+                ' A "{" that is never closed leaves an empty slot, which names no parameter.
+            ElseIf blnFirst Then
                 g_strFieldName(k) = m_strBUFF(j)
                 blnFirst = False
             Else
