@@ -24,6 +24,7 @@ Public Class frmSql
     ''' or clear the text reset it afterwards.
     ''' </summary>
     Private m_blnEdit As Boolean
+    Private m_objFont As Drawing.Font
 
     ''' <summary>
     ''' Placeholder names in the order they appear in the SQL, with duplicates kept.
@@ -71,10 +72,14 @@ Public Class frmSql
     ''' </summary>
     Private Sub msub_setFormInit()
         '画面初期値セット
-        txtSQL.Font = New Drawing.Font("ＭＳ ゴシック", g_intFontSize, FontStyle.Regular)
+        ' One font serves all three; it is made again only when the size setting has changed.
+        If m_objFont Is Nothing OrElse m_objFont.Size <> g_intFontSize Then
+            m_objFont = New Drawing.Font("ＭＳ ゴシック", g_intFontSize, FontStyle.Regular)
+        End If
+        txtSQL.Font = m_objFont
 
-        lblGauge.Font = New Drawing.Font("ＭＳ ゴシック", g_intFontSize, FontStyle.Regular)
-        lblFigure.Font = New Drawing.Font("ＭＳ ゴシック", g_intFontSize, FontStyle.Regular)
+        lblGauge.Font = m_objFont
+        lblFigure.Font = m_objFont
 
         txtSQL.Top = Panel1.Top + Panel1.Height
         txtSQL.Width = Me.ClientSize.Width

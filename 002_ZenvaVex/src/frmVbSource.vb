@@ -2,6 +2,7 @@ Public Class frmVbSource
     Private Const mcst_strProgramName As String = "SQL to VB Source Output"
 
     Private m_strTitle As String
+    Private m_objFont As System.Drawing.Font
 
     '-- フォームロード
     Private Sub frmVbSource_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -19,9 +20,13 @@ Public Class frmVbSource
     '-- フォーム初期化
     Private Sub msub_setFormInit()
         ' Fonts are set first because the stacking below reads the resulting label heights.
-        txtSource.Font = New System.Drawing.Font("ＭＳ ゴシック", g_intFontSize, System.Drawing.FontStyle.Regular)
-        lblGauge.Font = New System.Drawing.Font("ＭＳ ゴシック", g_intFontSize, System.Drawing.FontStyle.Regular)
-        lblFigure.Font = New System.Drawing.Font("ＭＳ ゴシック", g_intFontSize, System.Drawing.FontStyle.Regular)
+        ' One font serves all three; it is made again only when the size setting has changed.
+        If m_objFont Is Nothing OrElse m_objFont.Size <> g_intFontSize Then
+            m_objFont = New System.Drawing.Font("ＭＳ ゴシック", g_intFontSize, System.Drawing.FontStyle.Regular)
+        End If
+        txtSource.Font = m_objFont
+        lblGauge.Font = m_objFont
+        lblFigure.Font = m_objFont
         lblFigure.Top = 2
         lblGauge.Top = lblFigure.Top + lblFigure.Height
         txtSource.Top = lblGauge.Top + lblGauge.Height
