@@ -106,6 +106,8 @@ public class conCSV
                 {
                     msub_ShowMessage(ex);
                 }
+                // Opened but not begun: the caller calls no end method, so the connection closes here.
+                if (!functionReturnValue) m_objCon.Close();
             }
             catch (Exception ex)
             {
@@ -260,7 +262,8 @@ public class conCSV
         string str = f.ReadLine();
         string[] functionReturnValue = null;
         f.Close();
-        functionReturnValue = str.Split(',');
+        // An empty file has no header line, and so no fields.
+        functionReturnValue = str == null ? new string[0] : str.Split(',');
         if (Strings.StrComp(strHDR, "NO", Microsoft.VisualBasic.CompareMethod.Binary) == 0)
         {
             int loopTo = functionReturnValue.Length - 1;
