@@ -19,15 +19,15 @@ public class conCSV
     public conCSV(string strDNM, string strHDR, bool blnShowError = false)
     {
         m_strConnectString = Strings.Replace(
-        Strings.Replace((string)"Provider=Microsoft.Jet.OLEDB.4.0;Data Source=[DNM];Extended Properties=\"text;HDR=[HDR];FMT=Delimited\"", (string)"[DNM]", (string)strDNM,
-        Compare: Constants.vbBinaryCompare), (string)"[HDR]", (string)strHDR, Compare: Constants.vbBinaryCompare);
+        Strings.Replace("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=[DNM];Extended Properties=\"text;HDR=[HDR];FMT=Delimited\"", "[DNM]", strDNM,
+        Compare: Constants.vbBinaryCompare), "[HDR]", strHDR, Compare: Constants.vbBinaryCompare);
         m_blnShowError = blnShowError;
     }
     public conCSV(string strDNM, bool blnShowError = false)
     {
         m_strConnectString = Strings.Replace(
-        Strings.Replace((string)"Provider=Microsoft.Jet.OLEDB.4.0;Data Source=[DNM];Extended Properties=\"text;HDR=[HDR];FMT=Delimited\"", (string)"[DNM]", (string)strDNM,
-        Compare: Constants.vbBinaryCompare), (string)"[HDR]", "YES", Compare: Constants.vbBinaryCompare);
+        Strings.Replace("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=[DNM];Extended Properties=\"text;HDR=[HDR];FMT=Delimited\"", "[DNM]", strDNM,
+        Compare: Constants.vbBinaryCompare), "[HDR]", "YES", Compare: Constants.vbBinaryCompare);
         m_blnShowError = blnShowError;
     }
 
@@ -130,7 +130,7 @@ public class conCSV
             m_objCmd.CommandText = strSQL;
             try
             {
-                int lngRet = m_objCmd.ExecuteNonQuery();
+                m_objCmd.ExecuteNonQuery();
                 return true;
             }
             catch (Exception ex)
@@ -169,7 +169,6 @@ public class conCSV
         bool functionReturnValue = false;
         try
         {
-            int lngCnt;
             OleDbConnection objdcn = new OleDbConnection(m_strConnectString);
             try
             {
@@ -186,7 +185,7 @@ public class conCSV
                             objCmd.CommandText = strSQL;
                             try
                             {
-                                lngCnt = objCmd.ExecuteNonQuery();
+                                objCmd.ExecuteNonQuery();
                                 objTra.Commit();
                                 functionReturnValue = true;
                             }
@@ -229,23 +228,20 @@ public class conCSV
     {
         if (m_blnShowError)
         {
-            Interaction.MsgBox(ex.Message.ToString(), (MsgBoxStyle.Critical), mcst_strMessageTitle);
+            Interaction.MsgBox(ex.Message, MsgBoxStyle.Critical, mcst_strMessageTitle);
         }
     }
 
     public string[] gfnc_strFileList(string strPath)
     {
         int lngCnt;
-        string strFile;
         string[] functionReturnValue = null;
-        strFile = "";
         lngCnt = 0;
         functionReturnValue = new string[1];
-        string[] dai = System.IO.Directory.GetFiles(strPath, "*.csv");
-        foreach(string temp in dai)
+        foreach(string strFile in System.IO.Directory.GetFiles(strPath, "*.csv"))
         {
-            functionReturnValue = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((System.Array)functionReturnValue, new string[lngCnt + 1]);
-            functionReturnValue[lngCnt] = Path.GetFileName(temp);
+            functionReturnValue = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(functionReturnValue, new string[lngCnt + 1]);
+            functionReturnValue[lngCnt] = Path.GetFileName(strFile);
             lngCnt++;
         }
         if (lngCnt == 0)
@@ -258,16 +254,15 @@ public class conCSV
     public string[] gfnc_strFieldList(string strFileName, string strHDR = "YES")
     {
         int iCnt;
-        StreamReader f = new StreamReader(strFileName, Encoding.GetEncoding("shift_jis"));
-        string str = f.ReadLine();
+        StreamReader objReader = new StreamReader(strFileName, Encoding.GetEncoding("shift_jis"));
+        string strLine = objReader.ReadLine();
         string[] functionReturnValue = null;
-        f.Close();
+        objReader.Close();
         // An empty file has no header line, and so no fields.
-        functionReturnValue = str == null ? new string[0] : str.Split(',');
+        functionReturnValue = strLine == null ? new string[0] : strLine.Split(',');
         if (Strings.StrComp(strHDR, "NO", Microsoft.VisualBasic.CompareMethod.Binary) == 0)
         {
-            int loopTo = functionReturnValue.Length - 1;
-            for (iCnt = 0; iCnt <= loopTo; iCnt++)
+            for (iCnt = 0; iCnt < functionReturnValue.Length; iCnt++)
                 functionReturnValue[iCnt] = "F" + (iCnt + 1).ToString();
         }
         return functionReturnValue;
