@@ -41,7 +41,7 @@ Public Class frmLogon
             ' A saved value of zero or empty also takes the default, because comparing with
             ' Nothing matches those too.
             If objRegistry.gfnc_intRegistry("putC2E", "intRowMax_CSV", False) = Nothing Then
-                g_intRowMax = 65535
+                g_intRowMax = gcst_intRowMax
             Else
                 g_intRowMax = objRegistry.gfnc_intRegistry("putC2E", "intRowMax_CSV", False)
             End If

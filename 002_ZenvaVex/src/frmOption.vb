@@ -39,7 +39,7 @@ Public Class frmOption
             ' rounds to 1 and passes while "65535.2" is rejected.
             If Math.Round(CDbl(txtRowMax.Text)) <= 0 Then
                 bolMsg = True
-            ElseIf CDbl(txtRowMax.Text) > 65535 Then
+            ElseIf CDbl(txtRowMax.Text) > gcst_intRowMax Then
                 bolMsg = True
             End If
         Else
@@ -56,8 +56,8 @@ Public Class frmOption
         ' Each global is set before its registry write, and the write's Boolean result is not
         ' checked, so the session keeps the new value whatever the write does.
         g_intRowMax = CInt(txtRowMax.Text)                  '最大出力行数
-        If g_intRowMax > 65535 Then
-            g_intRowMax = 65535
+        If g_intRowMax > gcst_intRowMax Then
+            g_intRowMax = gcst_intRowMax
         End If
         Call objRegistry.gfnc_blnSetRegistry("putC2E", "intRowMax_CSV", g_intRowMax, False)
         g_intFontSize = CInt(txtFontSize.Text)              'フォントサイズ
