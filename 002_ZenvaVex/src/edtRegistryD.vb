@@ -56,7 +56,7 @@ Public Class edtRegistryD
 
     Private Sub msub_ShowMessage(ByVal ex As Exception, ByVal blnShowError As Boolean)
         If blnShowError Then
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Critical, mcst_strMessageTitle)
+            MsgBox(ex.Message, MsgBoxStyle.Critical, mcst_strMessageTitle)
         End If
     End Sub
 End Class

@@ -107,7 +107,7 @@ Public Class frmOption
         Dim strPath As String
         strPath = txtPath.Text
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtPath.Text = FolderBrowserDialog1.SelectedPath.ToString.Trim
+            txtPath.Text = FolderBrowserDialog1.SelectedPath.Trim
         Else
             ' Keeps whatever path was in the box when the dialog is cancelled.
             txtPath.Text = strPath

@@ -99,7 +99,7 @@ Public Class frmSql
             'データテーブルを取得
             dtTable = objDB.gfnc_getDataTable(mfnc_sqlGetTable)
         Catch errExcel As Exception
-            MsgBox(errExcel.Message.ToString, MsgBoxStyle.Critical)
+            MsgBox(errExcel.Message, MsgBoxStyle.Critical)
             Exit Sub
         Finally
 
@@ -115,23 +115,14 @@ Public Class frmSql
             intRowCnt = dtTable.Rows.Count
 
             If dtTable Is Nothing Then
-                Dim massage As String
-
-                massage = "データの取得に失敗しました。"
-                MsgBox(massage, MsgBoxStyle.Information, mcst_strProgramName)
+                MsgBox("データの取得に失敗しました。", MsgBoxStyle.Information, mcst_strProgramName)
 
             ElseIf intRowCnt = 0 Then
-                Dim massage As String
-
-                massage = "対象データがありませんでした。"
-                MsgBox(massage, MsgBoxStyle.Information, mcst_strProgramName)
+                MsgBox("対象データがありませんでした。", MsgBoxStyle.Information, mcst_strProgramName)
 
             ElseIf intRowCnt > g_intRowMax Then
-                Dim massage As String
-
-                massage = "抽出データが最大行数を超えました。" & vbCrLf & _
-                          "条件を絞り込んで再出力してください"
-                MsgBox(massage, MsgBoxStyle.Information, mcst_strProgramName)
+                MsgBox("抽出データが最大行数を超えました。" & vbCrLf & _
+                       "条件を絞り込んで再出力してください", MsgBoxStyle.Information, mcst_strProgramName)
             Else
                 Try
                     'ExceL起動
@@ -143,7 +134,7 @@ Public Class frmSql
                     objDBtoExcel.gsub_ShowFile()
 
                 Catch errExcel As Exception
-                    MsgBox(errExcel.Message.ToString, MsgBoxStyle.Critical)
+                    MsgBox(errExcel.Message, MsgBoxStyle.Critical)
                     Exit Sub
                 Finally
 
@@ -445,7 +436,6 @@ Public Class frmSql
                 ' Surrounding whitespace is dropped on load. Save writes the text unchanged.
                 txtSQL.Text = txtSQL.Text.Trim
                 txtSQL.Select()
-                txtSQL.Select()
 
                 sr.Close()
                 stream.Close()
@@ -580,9 +570,7 @@ Public Class frmSql
                     ByVal e As System.EventArgs) Handles 登録AToolStripMenuItem.Click
 
         If mfnc_blnGetProperty() = False Then
-            Dim strMassage As String
-            strMassage = "パラメータの設定がありません"
-            MsgBox(strMassage, MsgBoxStyle.Critical, mcst_strProgramName)
+            MsgBox("パラメータの設定がありません", MsgBoxStyle.Critical, mcst_strProgramName)
             Exit Sub
         End If
 
@@ -596,9 +584,7 @@ Public Class frmSql
 
         ' Edit reuses the list from the last rebuild, so it can lag behind later SQL changes.
         If g_strFieldName Is Nothing Then
-            Dim strMassage As String
-            strMassage = "パラメータの設定がありません"
-            MsgBox(strMassage, MsgBoxStyle.Critical, mcst_strProgramName)
+            MsgBox("パラメータの設定がありません", MsgBoxStyle.Critical, mcst_strProgramName)
             Exit Sub
         End If
 
@@ -731,27 +717,22 @@ Public Class frmSql
                     ByVal e As System.EventArgs) Handles パラメータ挿入AToolStripMenuItem.Click
 
 
-        Dim strFiled As String
-        Dim strMassage As String
-        strMassage = "パラメータの項目名を入力して下さい"
+        Dim strField As String
 
         ' Cancel returns "", which still replaces any selected text with nothing.
-        strFiled = InputBox(strMassage, mcst_strProgramName, "").Trim()
+        strField = InputBox("パラメータの項目名を入力して下さい", mcst_strProgramName, "").Trim()
 
-        If strFiled.Length > 0 Then
-            strFiled = ("{" & strFiled & "}")
+        If strField.Length > 0 Then
+            strField = "{" & strField & "}"
         End If
-        txtSQL.SelectedText = strFiled
+        txtSQL.SelectedText = strField
 
     End Sub
 
     Private Sub 既存項目挿入ToolStripMenuItem_Click(ByVal sender As System.Object,
                                         ByVal e As System.EventArgs) Handles 既存項目挿入ToolStripMenuItem.Click
-        Dim strMassage As String
-
         If mfnc_blnGetProperty() = False Then
-            strMassage = "パラメータの設定がありません"
-            MsgBox(strMassage, MsgBoxStyle.Critical, mcst_strProgramName)
+            MsgBox("パラメータの設定がありません", MsgBoxStyle.Critical, mcst_strProgramName)
             Exit Sub
         End If
 
