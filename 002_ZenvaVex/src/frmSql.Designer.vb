@@ -50,12 +50,12 @@ Partial Class frmSql
         Me.パラメータPToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.登録AToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.編集EToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ヘルプHToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ツールTToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.VBソース変換VToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.Excel出力EToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripSeparator
         Me.オプション設定OToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ヘルプHToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
+        Me.ヘルプHToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.目次ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
         Me.バージョン情報ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -147,7 +147,7 @@ Partial Class frmSql
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ファイルFToolStripMenuItem, Me.編集EToolStripMenuItem, Me.パラメータPToolStripMenuItem, Me.ヘルプHToolStripMenuItem, Me.ヘルプHToolStripMenuItem1})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ファイルFToolStripMenuItem, Me.編集EToolStripMenuItem, Me.パラメータPToolStripMenuItem, Me.ツールTToolStripMenuItem, Me.ヘルプHToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(725, 26)
@@ -263,12 +263,12 @@ Partial Class frmSql
         Me.編集EToolStripMenuItem1.Size = New System.Drawing.Size(118, 22)
         Me.編集EToolStripMenuItem1.Text = "編集(&E)"
         '
-        'ヘルプHToolStripMenuItem
+        'ツールTToolStripMenuItem
         '
-        Me.ヘルプHToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VBソース変換VToolStripMenuItem, Me.Excel出力EToolStripMenuItem, Me.ToolStripMenuItem3, Me.オプション設定OToolStripMenuItem})
-        Me.ヘルプHToolStripMenuItem.Name = "ヘルプHToolStripMenuItem"
-        Me.ヘルプHToolStripMenuItem.Size = New System.Drawing.Size(74, 22)
-        Me.ヘルプHToolStripMenuItem.Text = "ツール(&T)"
+        Me.ツールTToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VBソース変換VToolStripMenuItem, Me.Excel出力EToolStripMenuItem, Me.ToolStripMenuItem3, Me.オプション設定OToolStripMenuItem})
+        Me.ツールTToolStripMenuItem.Name = "ツールTToolStripMenuItem"
+        Me.ツールTToolStripMenuItem.Size = New System.Drawing.Size(74, 22)
+        Me.ツールTToolStripMenuItem.Text = "ツール(&T)"
         '
         'VBソース変換VToolStripMenuItem
         '
@@ -293,12 +293,12 @@ Partial Class frmSql
         Me.オプション設定OToolStripMenuItem.Size = New System.Drawing.Size(179, 22)
         Me.オプション設定OToolStripMenuItem.Text = "オプション設定(&O)"
         '
-        'ヘルプHToolStripMenuItem1
+        'ヘルプHToolStripMenuItem
         '
-        Me.ヘルプHToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.目次ToolStripMenuItem, Me.ToolStripMenuItem1, Me.バージョン情報ToolStripMenuItem})
-        Me.ヘルプHToolStripMenuItem1.Name = "ヘルプHToolStripMenuItem1"
-        Me.ヘルプHToolStripMenuItem1.Size = New System.Drawing.Size(75, 22)
-        Me.ヘルプHToolStripMenuItem1.Text = "ヘルプ(&H)"
+        Me.ヘルプHToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.目次ToolStripMenuItem, Me.ToolStripMenuItem1, Me.バージョン情報ToolStripMenuItem})
+        Me.ヘルプHToolStripMenuItem.Name = "ヘルプHToolStripMenuItem"
+        Me.ヘルプHToolStripMenuItem.Size = New System.Drawing.Size(75, 22)
+        Me.ヘルプHToolStripMenuItem.Text = "ヘルプ(&H)"
         '
         '目次ToolStripMenuItem
         '
@@ -411,7 +411,7 @@ Partial Class frmSql
     Friend WithEvents パラメータPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 登録AToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 編集EToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ヘルプHToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ツールTToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents パラメータ挿入AToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents VBソース変換VToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -422,7 +422,7 @@ Partial Class frmSql
     Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents 既存項目挿入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 元に戻すRToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ヘルプHToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ヘルプHToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 目次ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents バージョン情報ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

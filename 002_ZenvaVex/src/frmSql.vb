@@ -682,7 +682,7 @@ Public Class frmSql
         msub_setFooter()
     End Sub
 
-    Private Sub 目次ToolStripMenuItem_Click_1(ByVal sender As System.Object, _
+    Private Sub 目次ToolStripMenuItem_Click(ByVal sender As System.Object, _
                                     ByVal e As System.EventArgs) Handles 目次ToolStripMenuItem.Click
 
         Process.Start("http://help.example/help/putC2E_2_0/help_frame.html")
