@@ -4,8 +4,8 @@ Public Class frmLogon
         Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
     End Function
 
-    Private Sub cmdLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLogon.Click
-        If Me.msub_chkConnectString Then
+    Private Sub cmdLogon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLogon.Click
+        If Me.mfnc_blnChkConnectString Then
             ' The folder is saved only after it passes the check, so an empty name is never
             ' stored.
             objRegistry.gfnc_blnSetRegistry("putC2E", "strFileName_CSV", Me.txtFileName.Text.Trim, False)
@@ -17,7 +17,7 @@ Public Class frmLogon
     Private Sub cmdQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuit.Click
         Me.Close()
     End Sub
-    Private Function msub_chkConnectString(Optional ByVal strParCON As String = "") As Boolean
+    Private Function mfnc_blnChkConnectString(Optional ByVal strParCON As String = "") As Boolean
         Dim strMSG As String
         With Me
             If .txtFileName.Text.Trim.Length = 0 Then
